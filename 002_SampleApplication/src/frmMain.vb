@@ -70,7 +70,7 @@ Public Class frmMain
                 sw.Close()
                 MessageBox.Show("There is no license File available" & vbCrLf & vbCrLf & "The Public Key of this machine is saved in the file " + LicenseFilePath + vbCrLf + vbCrLf + " Send this file to your Software Service Provider to get the License Key." & vbCrLf & vbCrLf & "Save the License Key given by your Software Vendor as " + LicenseFilePath + " This file will be already existing in your machine. Please overwrite the file with the License Key given by your Software Vendor", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Catch ex1 As Exception
-                MessageBox.Show("Error in writing the Public Key - " + ex.Message.ToString(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show("Error in writing the Public Key - " + ex1.Message.ToString(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
             Me.Dispose(True)
             Exit Sub
