@@ -4,7 +4,7 @@ Imports System.Reflection
 ''' Runs a step of a program on the test's thread and answers, as a user would, each modal window
 ''' it opens: a message box with the next reply (a DialogResult, OK by default), an InputBox by
 ''' typing the next reply (a String) and pressing OK, any other dialog with the next reply (an
-''' Action(Of Form)). Each message box is recorded as "Icon: text".
+''' Action(Of Form)). Each message box is recorded as "its icon's alert type: text".
 ''' </summary>
 Public Class Dialogs
     Public ReadOnly Messages As New List(Of String)
