@@ -30,9 +30,10 @@ Public Class GeneratorTests
     ' Fills in the License Request dialog and presses "Request License" once for each address.
     Private Shared Function Request(ByVal ParamArray addresses() As String) As Action(Of Form)
         Return Sub(dialog As Form)
+                   Dim requestDialog As BririMex.frmLicenseRequest = dialog
                    For Each emailAddress As String In addresses
-                       CType(dialog, BririMex.frmLicenseRequest).txtEmailAddress.Text = emailAddress
-                       CType(dialog, BririMex.frmLicenseRequest).Button1.PerformClick()
+                       requestDialog.txtEmailAddress.Text = emailAddress
+                       requestDialog.Button1.PerformClick()
                    Next
                End Sub
     End Function
@@ -97,8 +98,9 @@ Public Class GeneratorTests
         Assert.Equal(2, messages.Count)
         Assert.StartsWith("Warning: No demo license is issued online for " & address, messages(0))
         Assert.StartsWith("Information: Your Demo license request is sent.", messages(1))
-        Assert.Contains("The Public Key : " & LibraryTests.PublicKeyOfThisMachine(), Mail())
-        Assert.Contains("Email Address : " & address, Mail())
+        Dim mailed As String = Mail()
+        Assert.Contains("The Public Key : " & LibraryTests.PublicKeyOfThisMachine(), mailed)
+        Assert.Contains("Email Address : " & address, mailed)
     End Sub
 
     <Fact>
