@@ -4,7 +4,7 @@ Imports System.IO
 
 Public Class Crypt
 
-    Dim TheKey As Byte() = {1, 35, 69, 103, 137, 171, 205, 239}
+    Dim TheKey As Byte() = {1, 2, 3, 4, 5, 6, 7, 8}
     Public Vector As Byte()
     Protected Friend Function Encrypt(ByVal message As String) As String
         Dim des As New DESCryptoServiceProvider()

@@ -5,7 +5,7 @@ Imports System.IO
 
 Public Class Crypt1
 
-    Dim TheKey As Byte() = {2, 36, 70, 104, 138, 172, 206, 240}
+    Dim TheKey As Byte() = {8, 7, 6, 5, 4, 3, 2, 1}
     Dim Vector As Byte() = {33, 67, 101, 135, 169, 203, 237, 255}
 
     Protected Friend Function Encrypt(ByVal message As String) As String
