@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports Microsoft.Win32
 Imports Xunit
 
@@ -83,28 +82,18 @@ Public Class GeneratorTests
         Assert.Equal("garbage!", Registry.GetValue(KeyPath, "Key", Nothing))
     End Sub
 
-    ' Runs the Generator's (or the library's) Crypt or Crypt1, the former with the private key
-    ' "licensee" as btnGenerate sets it.
-    Private Shared Function Cipher(ByVal part As Type, ByVal name As String, ByVal method As String, ByVal message As String) As String
-        Dim all As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim type As Type = part.Assembly.GetType("BririMex." & name)
-        Dim instance As Object = Activator.CreateInstance(type)
-        If name = "Crypt" Then type.GetField("Vector", all).SetValue(instance, Text.Encoding.ASCII.GetBytes("licensee"))
-        Return type.GetMethod(method, all).Invoke(instance, {message})
-    End Function
-
     <Fact>
     Public Sub GenerateLicenseKey_Ciphers_ReadTheLibrarysPublicKey_AndWriteWhatTheLibraryReads()
         Dim publicKey As String = LibraryTests.PublicKeyOfThisMachine()
         Dim serial As String = Nothing, text As String = Nothing
         Dim messages As List(Of String) = New Dialogs().Run(
             Sub()
-                serial = Cipher(GetType(BririMex.frmMain), "Crypt1", "Decrypt", publicKey)
-                text = Cipher(GetType(BririMex.License), "Crypt", "Decrypt", Cipher(GetType(BririMex.frmMain), "Crypt", "Encrypt", "not a licence key"))
+                serial = LibraryTests.Cipher(GetType(BririMex.frmMain), "Crypt1", "Decrypt", publicKey)
+                text = LibraryTests.Cipher(GetType(BririMex.License), "Crypt", "Decrypt", LibraryTests.Cipher(GetType(BririMex.frmMain), "Crypt", "Encrypt", "not a licence key"))
             End Sub)
 
         Assert.Empty(messages)
-        Assert.Equal(Cipher(GetType(BririMex.License), "Crypt1", "Decrypt", publicKey), serial)
+        Assert.Equal(LibraryTests.Cipher(GetType(BririMex.License), "Crypt1", "Decrypt", publicKey), serial)
         Assert.Equal("not a licence key", text)
     End Sub
 

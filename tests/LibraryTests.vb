@@ -11,6 +11,16 @@ Public Class LibraryTests
         Return lic.PublicKey
     End Function
 
+    ' Runs Crypt or Crypt1 of the library or of the Generator (the assembly of part); Crypt gets
+    ' the private key "licensee" as its Vector, as License and btnGenerate set it.
+    Friend Shared Function Cipher(ByVal part As Type, ByVal name As String, ByVal method As String, ByVal message As String) As String
+        Dim all As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim type As Type = part.Assembly.GetType("BririMex." & name)
+        Dim instance As Object = Activator.CreateInstance(type)
+        If name = "Crypt" Then type.GetField("Vector", all).SetValue(instance, Text.Encoding.ASCII.GetBytes("licensee"))
+        Return type.GetMethod(method, all).Invoke(instance, {message})
+    End Function
+
     <Fact>
     Public Sub PublicKey_IsTheVolumeSerialOfTheRoot_SameEachTime()
         Dim statvfs As New ProcessStartInfo("python3", "-c ""import os; print('%08X' % (os.statvfs('/').f_fsid & 0xFFFFFFFF))""")
@@ -23,9 +33,7 @@ Public Class LibraryTests
         Assert.Equal(24, key.Length)
         Assert.Equal(key, PublicKeyOfThisMachine())
         ' The key is the serial, "hhhh-llll", in the library's own Crypt1 format.
-        Dim crypt1 As Type = GetType(License).Assembly.GetType("BririMex.Crypt1")
-        Dim decrypt As MethodInfo = crypt1.GetMethod("Decrypt", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Assert.Equal(serial.Substring(0, 4) & "-" & serial.Substring(4), decrypt.Invoke(Activator.CreateInstance(crypt1), {key}))
+        Assert.Equal(serial.Substring(0, 4) & "-" & serial.Substring(4), Cipher(GetType(License), "Crypt1", "Decrypt", key))
     End Sub
 
     <Fact>
