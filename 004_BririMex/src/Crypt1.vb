@@ -12,7 +12,7 @@ Public Class Crypt1
         Dim des As New DESCryptoServiceProvider()
         Dim mStream As New MemoryStream()
         Dim cryptoStream As CryptoStream
-        Dim utf8encoder As Encoding = Encoding.ASCII
+        Dim asciiEncoder As Encoding = Encoding.ASCII
         Dim data As Byte()
         Dim result As String
 
@@ -20,7 +20,7 @@ Public Class Crypt1
             Return ""
         End If
 
-        data = utf8encoder.GetBytes(message)
+        data = asciiEncoder.GetBytes(message)
         Try
 
             cryptoStream = New CryptoStream(mStream, des.CreateEncryptor(TheKey, Vector), CryptoStreamMode.Write)
@@ -41,7 +41,7 @@ Public Class Crypt1
     Protected Friend Function Decrypt(ByVal message As String) As String
         Dim des As New DESCryptoServiceProvider
 
-        Dim utf8encoder As Encoding = Encoding.ASCII
+        Dim asciiEncoder As Encoding = Encoding.ASCII
         Dim mStream As New MemoryStream
         Dim cryptoStream As CryptoStream
 
@@ -63,7 +63,7 @@ Public Class Crypt1
 
             cryptoStream.Write(data, 0, data.Length)
             cryptoStream.FlushFinalBlock()
-            result = utf8encoder.GetString(mStream.ToArray)
+            result = asciiEncoder.GetString(mStream.ToArray)
             mStream.Close()
             cryptoStream.Close()
         Catch ex As CryptographicException
