@@ -14,7 +14,7 @@ Public Class frmMain
     Dim crpt1 As Crypt1 = New Crypt1
     Private Sub btnGenerate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGenerate.Click
         Dim edition As Int32 = 0
-        Dim ms As String, Res As Int32, lickey As String
+        Dim expirydate As String, Res As Int32, programid As String
         Dim mydate As String
         Dim refdate As DateTime = Nothing
         Dim validity As Boolean
@@ -60,8 +60,8 @@ Public Class frmMain
             Try
                 Dim encoding As New System.Text.ASCIIEncoding()
                 crpt.Vector = encoding.GetBytes(txtPrivateKey.Text)
-                lickey = New String(crpt1.Decrypt(txtPublicKey.Text))
-                ms = String.Format("{0:dd}", CDate(dtLicenseExpiry.Value)) & String.Format("{0:MM}", CDate(dtLicenseExpiry.Value)) & String.Format("{0:yyyy}", CDate(dtLicenseExpiry.Value))
+                programid = crpt1.Decrypt(txtPublicKey.Text)
+                expirydate = String.Format("{0:dd}", dtLicenseExpiry.Value) & String.Format("{0:MM}", dtLicenseExpiry.Value) & String.Format("{0:yyyy}", dtLicenseExpiry.Value)
                 Dim mEdition As Int32 = 0
                 Try
                     mEdition = txtLicenseOption.Text
@@ -69,7 +69,7 @@ Public Class frmMain
                     mEdition = 0
                 End Try
                 mydate = String.Format("{0:dd}", Now) & String.Format("{0:MM}", Now) & String.Format("{0:yyyy}", Now)
-                txtLicenseKey.Text = crpt.Encrypt(lickey & "~" & chkLicenseExpiryDate.Checked.ToString & "~" & ms & "~" & mEdition.ToString & "~" & mydate)
+                txtLicenseKey.Text = crpt.Encrypt(programid & "~" & chkLicenseExpiryDate.Checked.ToString & "~" & expirydate & "~" & mEdition.ToString & "~" & mydate)
             Catch ex As Exception
                 MessageBox.Show(ex.Message.ToString, "BririMex", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
