@@ -90,9 +90,7 @@ Public Class frmLicenseRequest
                 Dim Msg As New System.Net.Mail.MailMessage
 
                 SmtpMail.Host = "smtp.net4india.com"
-                SmtpMail.Credentials() = New System.Net.NetworkCredential("requests@licensing.example", "<SMTP_PASSWORD>")
-
-                Msg = New System.Net.Mail.MailMessage
+                SmtpMail.Credentials = New System.Net.NetworkCredential("requests@licensing.example", "<SMTP_PASSWORD>")
 
                 Msg.From = New System.Net.Mail.MailAddress("""BririMex"" <requests@licensing.example>")
                 Msg.To.Add("requests@licensing.example")
