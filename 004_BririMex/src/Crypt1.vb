@@ -12,7 +12,6 @@ Public Class Crypt1
         Dim des As New DESCryptoServiceProvider()
         Dim mStream As New MemoryStream()
         Dim cryptoStream As CryptoStream
-        Dim asciiEncoder As Encoding = Encoding.ASCII
         Dim data As Byte()
         Dim result As String
 
@@ -20,7 +19,7 @@ Public Class Crypt1
             Return ""
         End If
 
-        data = asciiEncoder.GetBytes(message)
+        data = Encoding.ASCII.GetBytes(message)
         Try
 
             cryptoStream = New CryptoStream(mStream, des.CreateEncryptor(TheKey, Vector), CryptoStreamMode.Write)
@@ -41,7 +40,6 @@ Public Class Crypt1
     Protected Friend Function Decrypt(ByVal message As String) As String
         Dim des As New DESCryptoServiceProvider
 
-        Dim asciiEncoder As Encoding = Encoding.ASCII
         Dim mStream As New MemoryStream
         Dim cryptoStream As CryptoStream
 
@@ -63,7 +61,7 @@ Public Class Crypt1
 
             cryptoStream.Write(data, 0, data.Length)
             cryptoStream.FlushFinalBlock()
-            result = asciiEncoder.GetString(mStream.ToArray)
+            result = Encoding.ASCII.GetString(mStream.ToArray)
             mStream.Close()
             cryptoStream.Close()
         Catch ex As CryptographicException
